@@ -11,6 +11,8 @@ Public MustInherit Class clsWebProvider
         Daily = 0
         ISH = 1
         ISD = 2
+        Integrated_Surface_Hourly = 1
+        Integrated_Surface_Subhourly = 2
     End Enum
     Public ProviderType As enumProviderType
     Public Enum enumProviderType

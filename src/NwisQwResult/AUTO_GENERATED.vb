@@ -2,7 +2,7 @@ Imports System.Web.Services.Protocols
 Imports System.Diagnostics
 Imports System.Xml.Serialization
 
-Namespace NwisQwStation
+Namespace NwisQwResult
 
 ''' <summary>
 ''' Shape of one lab sample preparation step within a result. XmlSerializer maps each public
