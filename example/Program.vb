@@ -36,14 +36,12 @@ Module Program
         Next
         P.SelectedStations = If(Opts.ContainsKey("stations"), List(Opts("stations")), P.dictStations.Keys.ToList)
 
-        If Not soap Then
-            If Not Check(P, P.GetParameters(), "GetParameters") Then Return 1
-            Console.WriteLine("Parameters ({0}):", P.dictParameters.Count)
-            For Each p2 In P.dictParameters
-                Console.WriteLine("  {0}  {1}  [{2}]  count {3}", p2.Key, p2.Value.ParmName, p2.Value.Units, p2.Value.Count)
-            Next
-            P.SelectedParameters = If(Opts.ContainsKey("params"), List(Opts("params")), P.dictParameters.Keys.ToList)
-        End If
+        If Not Check(P, P.GetParameters(), "GetParameters") Then Return 1
+        Console.WriteLine("Parameters ({0}):", P.dictParameters.Count)
+        For Each p2 In P.dictParameters
+            Console.WriteLine("  {0}  {1}  [{2}]  count {3}", p2.Key, p2.Value.ParmName, p2.Value.Units, p2.Value.Count)
+        Next
+        P.SelectedParameters = If(Opts.ContainsKey("params"), List(Opts("params")), P.dictParameters.Keys.ToList)
 
         If Check(P, P.GetResultCount(Not soap), "GetResultCount") Then Console.WriteLine("Count: {0}", P.DataCount)
         ok = If(soap, CType(P, clsNwisQw).GetResultsWebService(), P.GetResults())
