@@ -114,7 +114,7 @@ Public Class clsNwisDv
             lstData.Clear()
             Dim NWISData As DataSet = Nothing
             Dim nProgress = 0
-            Dim nTotal = Me.SelectedStations.Count * Me.SelectedParameters.Count
+            Dim nTotal = 2 * Me.SelectedStations.Count * Me.SelectedParameters.Count
             ' The daily service is queried twice per station and parameter: statistic 00003 for
             ' averages, then 00006 for sums. The statistic name is stored on each record.
             For i As Integer = 1 To 2
@@ -206,6 +206,7 @@ Public Class clsNwisDv
                                     strSamp = Left(CType(GetValue(subValueRow2, "qualifiers", ""), String), 1)
                                     strDate = CType(GetValue(subValueRow2, "datetime", New Date), Date)
                                     Dim sValue As String = CType(GetValue(subValueRow2, "value_text", ""), String)
+                                    strRem = ""
                                     ' A non-numeric value carries a censor prefix. The censor code
                                     ' becomes a remark: "lt" and "nd" become "<", "gt" becomes
                                     ' ">", "pnq" becomes "P", and "nc" becomes empty.
@@ -371,6 +372,7 @@ Public Class clsNwisIV
                                 strSamp = CType(GetValue(subValueRow2, "qualifiers", ""), String)
                                 strDate = CType(GetValue(subValueRow2, "datetime", New Date), Date)
                                 Dim sValue As String = CType(GetValue(subValueRow2, "value_text", ""), String)
+                                strRem = ""
                                 If sValue.Length > 0 AndAlso Not IsNumeric(sValue) Then
                                     strRem = CType(GetValue(subValueRow2, "censorCode", ""), String)
                                     strRem = strRem.Replace("lt", "<").Replace("gt", ">").Replace("nc", "").Replace("nd", "<").Replace("pnq", "P")
