@@ -2,7 +2,8 @@
 '   example/run PROVIDER west south east north start end [options]
 ' Options: --stations ID,ID  --params CODE,CODE  (default: all listed)
 '          --ncdc Daily|ISH|ISD  --country NAME  --state NAME      (NCDC)
-'          --networks ID,ID                                      (CUAHSI)
+'          --networks ID,ID  (CUAHSI; default: all in the area)
+'          --wrdbservice SITE VARIABLE   WRDBService.GetValues for that site and variable, as its host would
 '          --soap   NWIS-QW stations and results through the SOAP services, full count
 Module Program
     Private Opts As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
@@ -20,12 +21,23 @@ Module Program
         Dim west As Single = Single.Parse(args(1), inv), south As Single = Single.Parse(args(2), inv)
         Dim east As Single = Single.Parse(args(3), inv), north As Single = Single.Parse(args(4), inv)
 
+        Dim startDate As Date = Date.Parse(args(5), inv), endDate As Date = Date.Parse(args(6), inv)
+        Dim w As Integer = Array.IndexOf(args, "--wrdbservice")
+        If w > 0 Then
+            Console.WriteLine(New Cuahsi_1_1.WRDBService().GetValues(args(w + 1), args(w + 2), startDate.ToString("yyyy-MM-ddTHH:mm:ss"), endDate.ToString("yyyy-MM-ddTHH:mm:ss"), ""))
+            Return 0
+        End If
+
         Dim P As clsWebProvider = clsWebProvider.GetWebProvider([Enum].Parse(GetType(clsWebProvider.enumProviderType), args(0), True))
         Console.WriteLine("{0}: {1}", P.ProviderType, P.URL)
         P.SetAreaOfInterest(New RectangleF(west, south, east - west, north - south))
         Dim ncdcType As clsWebProvider.enumNCDCDataType = [Enum].Parse(GetType(clsWebProvider.enumNCDCDataType), Opt("ncdc", "Daily"), True)
-        Dim networks As List(Of Integer) = List(Opt("networks", "")).Select(Function(s) CInt(s)).ToList
-        P.Initialize(Date.Parse(args(5), inv), Date.Parse(args(6), inv), ncdcType, Opt("country", ""), Opt("state", ""), networks, New List(Of String), New List(Of String), New List(Of HISCentral.SeriesRecord))
+        If P.dictNetworks.Count > 0 Then Console.WriteLine("Networks ({0}):", P.dictNetworks.Count)
+        For Each n In P.dictNetworks.Values
+            Console.WriteLine("  {0}  {1}  {2}  {3}", n.ServiceID, n.NetworkName, n.Title, n.servURL)
+        Next
+        Dim networks As List(Of Integer) = List(Opt("networks", String.Join(",", P.dictNetworks.Values.Select(Function(n) n.ServiceID)))).Select(Function(s) CInt(s)).ToList
+        P.Initialize(startDate, endDate, ncdcType, Opt("country", ""), Opt("state", ""), networks, New List(Of String), New List(Of String), New List(Of HISCentral.SeriesRecord))
         Dim soap As Boolean = Opts.ContainsKey("soap")
 
         Dim ok As Boolean = If(soap, CType(P, clsNwisQw).GetStationsWebService(), P.GetStations())
@@ -43,6 +55,9 @@ Module Program
                 Console.WriteLine("  {0}  {1}  [{2}]  count {3}", p2.Key, p2.Value.ParmName, p2.Value.Units, p2.Value.Count)
             Next
             P.SelectedParameters = If(Opts.ContainsKey("params"), List(Opts("params")), P.dictParameters.Keys.ToList)
+            ' CUAHSI: the series of the chosen stations and parameters go to Initialize.
+            Dim series = P.dictSeries.Values.Where(Function(s) P.SelectedStations.Contains(s.location) AndAlso P.SelectedParameters.Contains(s.VarCode)).ToList
+            If series.Count > 0 Then P.Initialize(startDate, endDate, ncdcType, Opt("country", ""), Opt("state", ""), networks, P.SelectedStations, P.SelectedParameters, series)
         End If
 
         If Check(P, P.GetResultCount(Not soap), "GetResultCount") Then Console.WriteLine("Count: {0}", P.DataCount)

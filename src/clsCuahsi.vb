@@ -44,7 +44,7 @@ Public Class clsCuahsi
             Else
                 Dim NetworksInBox As HISCentral.ServiceInfo()
 
-                NetworksInBox = HISCentralService.GetServicesInBox2(AreaOfInterest.Left, AreaOfInterest.Bottom, AreaOfInterest.Right, AreaOfInterest.Top)
+                NetworksInBox = HISCentralService.GetServicesInBox2(AreaOfInterest.Left, AreaOfInterest.Top, AreaOfInterest.Right, AreaOfInterest.Bottom)
 
                 dictNetworks.Clear()
 
@@ -134,8 +134,8 @@ Public Class clsCuahsi
         MyBase.GetResultCount(QuickCount)
 
         If QuickCount Then
-            ' A quick count adds the catalog ValueCount of each selected series to whatever
-            ' the base call left in DataCount.
+            ' A quick count adds up the catalog ValueCount of each selected series.
+            DataCount = 0
             For Each oSeries As HISCentral.SeriesRecord In SelectedSeries
                 With oSeries
                     DataCount = DataCount + .ValueCount
