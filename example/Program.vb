@@ -4,6 +4,7 @@
 '          --ncdc Daily|ISH|ISD  --country NAME  --state NAME      (NCDC)
 '          --networks ID,ID                                      (CUAHSI)
 '          --soap   NWIS-QW stations and results through the SOAP services, full count
+'          --full   also the full count from the service (after the quick count)
 Module Program
     Private Opts As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
@@ -46,6 +47,7 @@ Module Program
         End If
 
         If Check(P, P.GetResultCount(Not soap), "GetResultCount") Then Console.WriteLine("Count: {0}", P.DataCount)
+        If Opts.ContainsKey("full") AndAlso Check(P, P.GetResultCount(False), "GetResultCount") Then Console.WriteLine("Full count: {0}", P.DataCount)
         ok = If(soap, CType(P, clsNwisQw).GetResultsWebService(), P.GetResults())
         If Not Check(P, ok, "GetResults") Then Return 1
         Console.WriteLine("Values ({0}):", P.lstData.Count)

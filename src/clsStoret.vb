@@ -203,7 +203,6 @@ Public Class clsStoret
             '(if so, don't pass parameters into query, for faster query)
             Dim bAllParams As Boolean = dictParameters.Count = SelectedParameters.Count
 
-            Dim XM As New DataSet
             Dim iStart As Integer
             ' bAllParams must be computed before this Clear, because the comparison needs the
             ' parameter list built by GetParameters. The dictionary is then rebuilt below from the
@@ -236,6 +235,9 @@ Public Class clsStoret
                         ' Timeout is multiplied by 1000 because the web service proxy's Timeout is
                         ' in milliseconds.
                         StoretRes.Timeout = Timeout * 1000
+                        ' Each reply is read into its own DataSet, so the loop below sees only this
+                        ' query's rows.
+                        Dim XM As New DataSet
                         Dim s As String = CType(StoretRes.getResults(.AgencyCode, .SiteID, "", StartDate.ToString("MM/dd/yyyy"), EndDate.ToString("MM/dd/yyyy"), "", "", "", "", "", CName, ResultType)(0), System.Xml.XmlNode).OuterXml
 
                         XM.ReadXml(New System.IO.StringReader(s))
