@@ -133,7 +133,7 @@ Public Class StubResponse
     Public Sub Write(ByVal stream As IO.Stream)
         Dim data() As Byte = Encoding.UTF8.GetBytes(Body)
         Dim reason As String = If(Status = 200, "OK", If(Status = 404, "Not Found", If(Status = 500, "Internal Server Error", "Status")))
-        Dim head As String = String.Format("HTTP/1.1 {0} {1}{4}Content-Type: {2}{4}Content-Length: {3}{4}Connection: close{4}{4}", Status, reason, ContentType, data.Length, vbCrLf)
+        Dim head As String = String.Format("HTTP/1.1 {0} {1}{4}Content-Type: {2}{4}Content-Length: {3}{4}Connection: close{4}Proxy-Connection: close{4}{4}", Status, reason, ContentType, data.Length, vbCrLf)
         Dim h() As Byte = Encoding.ASCII.GetBytes(head)
         stream.Write(h, 0, h.Length)
         stream.Write(data, 0, data.Length)
