@@ -5,6 +5,7 @@
 '          --networks ID,ID  (CUAHSI; default: all in the area)
 '          --wrdbservice SITE VARIABLE   WRDBService.GetValues for that site and variable, as its host would
 '          --soap   NWIS-QW stations and results through the SOAP services, full count
+'          --full   also the full count from the service (after the quick count)
 Module Program
     Private Opts As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
@@ -59,6 +60,7 @@ Module Program
         If series.Count > 0 Then P.Initialize(startDate, endDate, ncdcType, Opt("country", ""), Opt("state", ""), networks, P.SelectedStations, P.SelectedParameters, series)
 
         If Check(P, P.GetResultCount(Not soap), "GetResultCount") Then Console.WriteLine("Count: {0}", P.DataCount)
+        If Opts.ContainsKey("full") AndAlso Check(P, P.GetResultCount(False), "GetResultCount") Then Console.WriteLine("Full count: {0}", P.DataCount)
         ok = If(soap, CType(P, clsNwisQw).GetResultsWebService(), P.GetResults())
         If Not Check(P, ok, "GetResults") Then Return 1
         Console.WriteLine("Values ({0}):", P.lstData.Count)
