@@ -160,7 +160,7 @@ Public Class clsCuahsi
                     ' Progress runs from 0 to Count - 1, so the last series reports full
                     ' progress. A False return means the user cancelled, and records gathered
                     ' so far stay in lstData.
-                    If Not SetProgress(iSeries, SelectedSeries.Count - 1, String.Format("Getting results for {0} ({1}); {2} values so far...", Left(.Sitename, 25), IIf(.conceptKeyword = "", .VarName.Trim, .conceptKeyword.Trim), idx)) Then Return False
+                    If Not SetProgress(iSeries, SelectedSeries.Count - 1, String.Format("Getting results for {0} ({1}); {2} values so far...", Left(.Sitename, 25), If(.conceptKeyword = "", .VarName.Trim, .conceptKeyword.Trim), idx)) Then Return False
                     iSeries = iSeries + 1
 
                     Me.Cuahsi_1_0.Url = .ServURL

@@ -27,7 +27,7 @@ Public Class clsIcis
             ' GetParameters and GetResults use this project's DB, so GetStations must run first.
             IcisProject = New clsProject("ICIS", True, "")
             With IcisProject
-                .DB = clsDB.GetDataProvider(clsDB.enumDBType.MySQL, IIf(Debugger.IsAttached, "192.168.0.254x", "dbserver.example"), "icis", "icis", "water", 30)
+                .DB = clsDB.GetDataProvider(clsDB.enumDBType.MySQL, IIf(Debugger.IsAttached, "192.168.0.254x", "dbserver.example"), "icis", My.Settings.IcisUserName, My.Settings.IcisPassword, 30)
                 ' The connection is tested before the dictionaries are cleared, so a failed
                 ' connection leaves the previous station list in place.
                 If Not .DB.TestConnection Then Throw New DataException("Unable to connect to database server; you may not have permission to view these data: " & .DB.DataSource)
@@ -82,6 +82,7 @@ Public Class clsIcis
 
     Public Overrides Function GetParameters(Optional ByVal NameFilter As String = "") As Boolean
 
+        Dim dt As DbDataReader = Nothing
         Try
             LastException = Nothing
             Cancelled = False
@@ -99,7 +100,7 @@ Public Class clsIcis
                     ' GROUP BY gives one row per PCode, with its count and date span taken across
                     ' all selected stations. Because PCodes are unique here, Add cannot meet a
                     ' duplicate.
-                    Dim dt As DbDataReader = .ExecuteReader( _
+                    dt = .ExecuteReader( _
                         "SELECT Dta.PCode, Anal_Name, Units, Count(Dta.Result) AS Count, " & _
                         "MIN(Dta.Date_Time) AS Mindate, MAX(Dta.Date_Time) AS MaxDate FROM " & _
                         "(SELECT * FROM Master WHERE Station_ID IN ({0})) Dta,PCodes " & _
@@ -123,6 +124,8 @@ Public Class clsIcis
         Catch ex As Exception
             LastException = ex
             Return False
+        Finally
+            If Not dt Is Nothing Then dt.Close()
         End Try
 
     End Function

@@ -315,7 +315,7 @@ Public Class clsNwisIV
                     strLink = String.Format("http://waterservices.usgs.gov/nwis/iv?sites={0}&startDT={1}&endDT={2}{3}", strStation.Replace("NWIS:", ""), Me.StartDate.ToString("yyyy-MM-dd"), Me.EndDate.ToString("yyyy-MM-dd"), IIf(strParmCode = "", "", "&parameterCd=" & strParmCode.Replace("NWIS:", "")))
                     If Not DownloadNwisData(strLink, NWISData) Then Return False
                     nProgress += 1
-                    If NWISData.Tables.Count = 0 Then
+                    If NWISData Is Nothing OrElse NWISData.Tables.Count = 0 Then
                         GoTo CPUW
                     End If
                     If Not ColumnExists(NWISData, "sitecode", "sitecode_Text") OrElse Not ColumnExists(NWISData, "variablecode", "variablecode_Text") Then

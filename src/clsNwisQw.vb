@@ -47,9 +47,11 @@ Public Class clsNwisQw
             Try
                 pOrganizations = NwisQWSta.getStations(pSta)
             Catch ex As Exception
-                ' This returns False without setting LastException.
+                LastException = ex
                 Return False
             End Try
+            dictStations.Clear()
+            dictAgencies.Clear()
 
             '### Organize output:
             Dim idAgency As String
@@ -143,7 +145,7 @@ Public Class clsNwisQw
 
         '### Loop through each parameter...
         For Each parameter As String In lstParameters
-            SetProgress(lstParameters.IndexOf(parameter), lstParameters.Count - 1, String.Format("Getting stations having {0} data... ({1} so far)", parameter, dictStations.Count))
+            If Not SetProgress(lstParameters.IndexOf(parameter), lstParameters.Count - 1, String.Format("Getting stations having {0} data... ({1} so far)", parameter, dictStations.Count)) Then Return False
             '### URL for this parameter:
             With AreaOfInterest
                 Dim URL As String = String.Format("{0}/Station/search?bBox={1},{2},{3},{4}&characteristicType={5}&mimeType=xml", BaseURL, .Left, .Top, .Right, .Bottom, parameter)
@@ -359,8 +361,8 @@ Public Class clsNwisQw
     End Function
 
     ''' <summary>
-    ''' This fetches all results for each station with no date or parameter filter. DataCount is not
-    ''' reset here, so it adds to its current value.
+    ''' This fetches all results for each station with no date or parameter filter. DataCount starts
+    ''' again at 0, so it counts the records held in lstData.
     ''' </summary>
     Public Function GetResultsWebService() As Boolean
         Try
@@ -368,6 +370,7 @@ Public Class clsNwisQw
             Cancelled = False
 
             lstData.Clear()
+            DataCount = 0
 
             For staCount As Integer = 0 To SelectedStations.Count - 1
                 '### Set progress:
@@ -385,9 +388,8 @@ Public Class clsNwisQw
                 Dim pOrganizations() As NwisQwResult.OrganizationDataType
                 pOrganizations = NwisQWRes.getResults(pResults)  'Make web calls and organize records
 
-                ' A Nothing response stops the loop for the remaining stations, but the call still
-                ' returns True.
-                If pOrganizations Is Nothing Then Exit For
+                ' A Nothing response means no results for this station; the loop goes on to the next.
+                If pOrganizations Is Nothing Then Continue For
 
                 For Each pOrg As NwisQwResult.OrganizationDataType In pOrganizations
                     For Each act As NwisQwResult.ActivityDataType In pOrg.Activity
@@ -407,7 +409,7 @@ Public Class clsNwisQw
                             Dim dtActivity As Date = CDate(strDate)
                             ' Round-tripping through "MM/dd/yyyy HH:mm" drops the seconds, so
                             ' 14:05:37 becomes 14:05.
-                            Dim ddd As Date = CDate(dtActivity.ToString("MM/dd/yyyy HH:mm"))
+                            Dim ddd As Date = Date.ParseExact(dtActivity.ToString("MM/dd/yyyy HH:mm", Globalization.CultureInfo.InvariantCulture), "MM/dd/yyyy HH:mm", Globalization.CultureInfo.InvariantCulture)
 
                             Dim depth As String = ""
                             If act.ActivityDescription IsNot Nothing AndAlso act.ActivityDescription.ActivityDepthHeightMeasure IsNot Nothing Then
@@ -483,6 +485,7 @@ Public Class clsNwisQw
                 .Siteid = New String() {pStationString}
             End With
 
+            DataCount = 0
             Dim pOrganizations() As NwisQwResult.OrganizationDataType
             pOrganizations = NwisQWRes.getResults(pResults)
             If pOrganizations IsNot Nothing Then
@@ -491,7 +494,7 @@ Public Class clsNwisQw
                     If Not SetProgress("1") Then Exit For
                     For Each act As NwisQwResult.ActivityDataType In pOrg.Activity
                         ' This counts every Result, including ones with neither value nor
-                        ' condition, and adds to the current DataCount.
+                        ' condition.
                         DataCount += act.Result.Length
                     Next
                 Next

@@ -86,7 +86,7 @@ Public Class clsStoret
                         ' The filter is a case-insensitive substring match, and an empty filter
                         ' keeps every station.
                         If NameFilter = "" OrElse Sname.ToUpper.Contains(NameFilter.ToUpper) Then
-                            If Not dictStations.ContainsKey(sid.Trim) Then
+                            If Not dictStations.ContainsKey(StationKey) Then
                                 dictStations.Add(StationKey, New clsStation(sid, StationKey, Sname, stype, AgCode, AgName, slat, slong, "", shuc, "", ""))
                             End If
                             ' An agency is added only when at least one of its stations passes the
@@ -162,7 +162,7 @@ Public Class clsStoret
                                 Dim c As String = TestNull(drCHR("Characteristic"), "")
                                 Dim dStart As Date = CDate(TestNull(drStation("ActivityStartDate"), Date.MinValue))
                                 Dim dEnd As Date = CDate(TestNull(drStation("ActivityStopDate"), Date.MinValue))
-                                If StartDate < dEnd Or EndDate > dStart Then
+                                If StartDate <= dEnd And EndDate >= dStart Then
                                     ' The first station seen for a characteristic supplies its
                                     ' station ID and dates. Later stations only add to Count.
                                     If Not dictParameters.ContainsKey(c) Then
@@ -255,6 +255,8 @@ Public Class clsStoret
                         Dim stdate As Date = Date.MinValue
                         Dim measval As Double = Double.MaxValue
 
+                        ' An empty reply has no tables: no results for this query.
+                        If XM.Tables.Count = 0 Then Continue For
                         For Each drOrg As DataRow In XM.Tables("Organization").Rows
                             For Each drOD As DataRow In drOrg.GetChildRows("Organization_OrganizationDescription")
                                 ' If several description rows exist, the last one wins. The

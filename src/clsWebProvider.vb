@@ -290,39 +290,37 @@ Public MustInherit Class clsWebProvider
     End Function
 
     Protected Function DownloadNwisData(ByVal URL As String, ByRef FileContents As String) As Boolean
+        Dim FileName As String = My.Computer.FileSystem.GetTempFileName
         Try
-            Dim FileName As String = My.Computer.FileSystem.GetTempFileName
             If Not DownloadWebPage(URL, FileName) Then Return False 'Timeout or error accessing URL
             ' Any exception, including a failed read, leaves FileContents empty and returns False.
             FileContents = My.Computer.FileSystem.ReadAllText(FileName)
-            My.Computer.FileSystem.DeleteFile(FileName)
             Return True
         Catch ex As System.Exception
             FileContents = ""
             Return False
+        Finally
+            My.Computer.FileSystem.DeleteFile(FileName)
         End Try
     End Function
 
     Protected Function DownloadWebPage(ByVal URL As String, ByVal FileName As String) As Boolean
-        If Not UCase(URL) Like "HTTP://*" Then URL = "http://" & URL
+        If Not UCase(URL) Like "HTTP://*" AndAlso Not UCase(URL) Like "HTTPS://*" Then URL = "http://" & URL
         Try
             Dim wreq As HttpWebRequest = WebRequest.Create(New Uri(URL))
             With wreq
                 ' Timeout is in seconds, so the default of 60 becomes 60000 ms.
                 .Timeout = Timeout * 1000 'milliseconds
-                Dim wr As WebResponse = .GetResponse()
-                Dim fs As New System.IO.FileStream(FileName, System.IO.FileMode.Create)
-                Dim rs As System.IO.Stream = wr.GetResponseStream()
-                Dim iReadCount As Integer
-                Dim buffer(1023) As Byte
-                Do
-                    ' Read returns 0 only at the end of the stream. Until then it copies up to
-                    ' 1024 bytes per pass.
-                    iReadCount = rs.Read(buffer, 0, buffer.Length)
-                    If iReadCount > 0 Then fs.Write(buffer, 0, iReadCount)
-                Loop Until iReadCount <= 0
-                fs.Close()
-                rs.Close()
+                Using wr As WebResponse = .GetResponse(), fs As New System.IO.FileStream(FileName, System.IO.FileMode.Create), rs As System.IO.Stream = wr.GetResponseStream()
+                    Dim iReadCount As Integer
+                    Dim buffer(1023) As Byte
+                    Do
+                        ' Read returns 0 only at the end of the stream. Until then it copies up to
+                        ' 1024 bytes per pass.
+                        iReadCount = rs.Read(buffer, 0, buffer.Length)
+                        If iReadCount > 0 Then fs.Write(buffer, 0, iReadCount)
+                    Loop Until iReadCount <= 0
+                End Using
             End With
             Return True
         Catch wex As WebException

@@ -81,6 +81,14 @@ Public Class CuahsiTests
     End Sub
 
     <Fact>
+    Public Sub ASeriesWithoutConceptKeywordIsRead()
+        Dim P As clsWebProvider = Prepare({2}, {"LBR:USU-LBR-Paradise"}, {"LBR:USU36"})
+        Assert.Null(P.SelectedSeries.Single.conceptKeyword)
+        Assert.True(P.GetResults(), "GetResults: " & P.LastException?.Message)
+        Assert.Equal({"1.1"}, P.lstData.Select(Function(r) CStr(r.Result)).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub DuplicateSeriesAreKeptOnce()
         Dim P As clsWebProvider = Prepare({1}, {"NWISDV:10105900"}, {"NWISDV:00060"})
         Assert.Single(P.dictSeries.Values.Where(Function(s) s.location = "NWISDV:10105900" AndAlso s.VarCode = "NWISDV:00060"))

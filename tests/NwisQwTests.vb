@@ -113,6 +113,49 @@ Public Class NwisQwTests
         ' 14:05:37 loses only its seconds; an activity without a time falls on midnight.
         Assert.Equal(2, P.lstData.Where(Function(r) r.DateTime = #4/14/2020 2:05:00 PM#).Count)
         Assert.Single(P.lstData, Function(r) r.DateTime = #11/5/2019#)
+
+        ' Under a culture that writes the day first, the dates stay the same.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Assert.True(P.GetResultsWebService(), "GetResultsWebService: " & P.LastException?.Message)
+            Assert.Equal(2, P.lstData.Where(Function(r) r.DateTime = #4/14/2020 2:05:00 PM#).Count)
+            Assert.Equal(3, P.lstData.Where(Function(r) r.DateTime = #2/11/2020 10:30:00 AM#).Count)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BySoapAStationWithoutResultsIsSkippedAndTheRestRead()
+        Dim P As clsNwisQw = NewProvider()
+        P.SelectedStations = New List(Of String) From {"USGS-02337000", Peachtree}
+        Assert.True(P.GetResultsWebService())
+        Assert.Equal(2, P.lstData.Count)
+        Assert.All(P.lstData, Sub(r) Assert.Equal(Peachtree, r.StationID))
+        Assert.Equal(2, P.DataCount)
+    End Sub
+
+    <Fact>
+    Public Sub BySoapASearchInAnotherAreaDropsTheStationsOfTheFirst()
+        Dim P As clsNwisQw = NewProvider()
+        Assert.True(P.GetStationsWebService())
+        P.SetAreaOfInterest(New RectangleF(-84.5, 34, 0.5, 0.5))
+        Assert.True(P.GetStationsWebService())
+        Assert.Equal({"USGS-02334430"}, P.dictStations.Keys.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub ByUrlCancelDuringTheStationSearchStopsIt()
+        Dim P As clsNwisQw = NewProvider()
+        Dim spy As New ProxySpy With {.OnStationSearch = AddressOf P.Cancel}
+        WebRequest.DefaultWebProxy = spy
+        Try
+            Assert.False(P.GetStations())
+            Assert.Equal(1, spy.StationSearches)
+        Finally
+            WebRequest.DefaultWebProxy = spy.Inner
+        End Try
     End Sub
 
     <Fact>
@@ -126,15 +169,22 @@ Public Class NwisQwTests
     End Sub
 
     ''' <summary>
-    ''' Passes every request on to the proxy from the environment and notes the result searches.
+    ''' Passes every request on to the proxy from the environment and notes the result searches;
+    ''' counts the station searches, calling OnStationSearch at each.
     ''' </summary>
     Private Class ProxySpy
         Implements IWebProxy
         Public ReadOnly Inner As IWebProxy = WebRequest.DefaultWebProxy
         Public ReadOnly Searches As New List(Of String)
+        Public StationSearches As Integer
+        Public OnStationSearch As Action
 
         Public Function GetProxy(ByVal destination As Uri) As Uri Implements IWebProxy.GetProxy
             If destination.AbsolutePath = "/Result/search" Then Searches.Add(destination.Query)
+            If destination.AbsolutePath = "/Station/search" Then
+                StationSearches += 1
+                OnStationSearch?.Invoke()
+            End If
             Return Inner.GetProxy(destination)
         End Function
 

@@ -37,7 +37,8 @@ Public Class StoretTests
     <Fact>
     Public Sub GetParametersSumsCharacteristicCountsOverStationsAndGroups()
         Dim P As clsWebProvider = Ready()
-        Assert.Equal({"Dissolved oxygen (DO)", "Fecal Coliform", "Nitrate", "pH", "Zinc"}, P.dictParameters.Keys.ToArray)
+        ' Nitrate was sampled in May only, after the dates asked for.
+        Assert.Equal({"Dissolved oxygen (DO)", "Fecal Coliform", "pH", "Zinc"}, P.dictParameters.Keys.ToArray)
         ' pH: three results at GAEPD-001 (one of them in 2019) and one at GAEPD-002.
         Assert.Equal(4, P.dictParameters("pH").Count)
         Assert.Equal(3, P.dictParameters("Zinc").Count)
@@ -80,7 +81,7 @@ Public Class StoretTests
         Dim P As clsWebProvider = Ready()
         Assert.True(P.GetResults())
         Assert.Equal({"pH", "Zinc; Dissolved; ug/l", "pH", "Zinc; Dissolved; ug/l", "Zinc; Dissolved; ug/l"}, P.lstData.Where(Function(d) d.StationID = "21GAEPD:GAEPD-001").Select(Function(d) d.PCode).ToArray)
-        P = Ready("Dissolved oxygen (DO)", "Fecal Coliform", "pH", "Zinc")
+        P = Ready("Fecal Coliform", "pH", "Zinc")
         Assert.True(P.GetResults())
         Assert.Equal({"pH", "pH", "Zinc; Dissolved; ug/l", "Zinc; Dissolved; ug/l", "Zinc; Dissolved; ug/l"}, P.lstData.Where(Function(d) d.StationID = "21GAEPD:GAEPD-001").Select(Function(d) d.PCode).ToArray)
     End Sub
@@ -88,6 +89,7 @@ Public Class StoretTests
     <Fact>
     Public Sub NonDetectGetsRemarkLessThan()
         Dim P As clsWebProvider = Ready("Zinc")
+        ' The first query, at CHAT-01, finds no Zinc: its empty reply is no error.
         Assert.True(P.GetResults())
         Assert.Equal({"", "", "<"}, P.lstData.OrderBy(Function(d) d.DateTime).Select(Function(d) d.RCode).ToArray)
     End Sub

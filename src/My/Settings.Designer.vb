@@ -163,6 +163,24 @@ Namespace My
                 Return CType(Me("WRDBDataWeb_edu_uta_hydrodb_WaterOneFlow"), String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("icis"), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property IcisUserName() As String
+            Get
+                Return CType(Me("IcisUserName"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("water"), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property IcisPassword() As String
+            Get
+                Return CType(Me("IcisPassword"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

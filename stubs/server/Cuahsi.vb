@@ -55,8 +55,9 @@ Public Module CuahsiHosts
                     If n Is Nothing OrElse v.Count = 0 OrElse v.Max < t1 OrElse v.Min > t2.AddDays(1) Then Continue For
                     sb.AppendFormat("<SeriesRecord><ServCode>{0}</ServCode><ServURL>{1}</ServURL><location>{2}</location><VarCode>{3}</VarCode><VarName>{4}</VarName><beginDate>{5:yyyy-MM-ddTHH:mm:ss}</beginDate><endDate>{6:yyyy-MM-ddTHH:mm:ss}</endDate><ValueCount>{7}</ValueCount><Sitename>{8}</Sitename><latitude>{9}</latitude><longitude>{10}</longitude>",
                                     StubData.Esc(s("ServCode")), StubData.Esc(n("ServURL")), StubData.Esc(s("location")), StubData.Esc(s("VarCode")), StubData.Esc(s("VarName")), v.Min, v.Max, v.Count, StubData.Esc(s("Sitename")), s("latitude"), s("longitude"))
-                    sb.AppendFormat("<datatype>{0}</datatype><valuetype>{1}</valuetype><samplemedium>{2}</samplemedium><timeunits>{3}</timeunits><conceptKeyword>{4}</conceptKeyword></SeriesRecord>",
-                                    StubData.Esc(s("datatype")), StubData.Esc(s("valuetype")), StubData.Esc(s("samplemedium")), StubData.Esc(s("timeunits")), StubData.Esc(s("conceptKeyword")))
+                    sb.AppendFormat("<datatype>{0}</datatype><valuetype>{1}</valuetype><samplemedium>{2}</samplemedium><timeunits>{3}</timeunits>{4}</SeriesRecord>",
+                                    StubData.Esc(s("datatype")), StubData.Esc(s("valuetype")), StubData.Esc(s("samplemedium")), StubData.Esc(s("timeunits")),
+                                    If(s("conceptKeyword") = "", "", "<conceptKeyword>" & StubData.Esc(s("conceptKeyword")) & "</conceptKeyword>"))
                 Next
             Case Else
                 Return Nothing

@@ -2,7 +2,8 @@
 ' Host qwwebservices.usgs.gov: /Codes/CharacteristicType (the characteristic types found in
 ' nwisqw_results.tsv), /Station/search and /Result/search (WQX XML), and the SOAP services
 ' /NWISQWWebServices/Station (getStations by BBox) and /NWISQWWebServices/Result (getResults by
-' Siteid, several sites joined by ";"). Sites come from nwisqw_stations.tsv.
+' Siteid, several sites joined by ";"; an empty body when none has results). Sites come from
+' nwisqw_stations.tsv.
 
 Public Module NwisQwHosts
     Private ReadOnly Inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
@@ -27,7 +28,9 @@ Public Module NwisQwHosts
                 Return Soap.Envelope(Wqx(Stations(Soap.Arg(Soap.Operation(req), "BBox"), results)))
             Case "/nwisqwwebservices/result"
                 Dim ids As New HashSet(Of String)(Soap.Args(Soap.Operation(req), "Siteid").SelectMany(Function(s) s.Split(";"c)))
-                Return Soap.Envelope(Wqx(Activities(results.Where(Function(r) ids.Contains(r("site"))))))
+                Dim sel = results.Where(Function(r) ids.Contains(r("site"))).ToList
+                ' Sites without results get a reply that holds nothing.
+                Return Soap.Envelope(If(sel.Count = 0, "", Wqx(Activities(sel))))
         End Select
         Return Nothing
     End Function

@@ -94,7 +94,8 @@ Public Module StoretHosts
         Dim sel = Selected(op, "StationId")
         Dim org = StubData.Rows("storet_stations.tsv").FirstOrDefault(Function(r) r("Org") = Soap.Arg(op, "OrganizationId"))
         Dim sb As New Text.StringBuilder("<WQX>")
-        If org IsNot Nothing Then
+        ' An organization appears only with results; a query that matches none gets an empty WQX.
+        If org IsNot Nothing AndAlso sel.Count > 0 Then
             sb.AppendFormat("<Organization><OrganizationDescription><OrganizationIdentifier>{0}</OrganizationIdentifier><OrganizationFormalName>{1}</OrganizationFormalName></OrganizationDescription>", StubData.Esc(org("Org")), StubData.Esc(org("OrgName")))
             ' One activity per visit (station, date and time), holding that visit's results.
             For Each act In sel.GroupBy(Function(p) p.Value("Station") & " " & p.Value("Date") & " " & p.Value("Time"))
