@@ -83,17 +83,13 @@ Public Class clsNwisDv
         If String.IsNullOrEmpty(strParamData) Then
             If Not Me.DownloadNwisData("http://nwis.waterdata.usgs.gov/nwis/pmcodes/pmcodes?radio_pm_search=param_group&pm_group=Physical&format=rdb&show=parameter_nm&show=parameter_units", strParamData) Then Return False
         End If
-        Dim strEachParam As String
         Dim strLine As String
-        Dim strResult As String
         dictParameters.Clear()
         For Each strLine In strParamData.Split(vbLf)
-            strEachParam = strLine
             ' Lines starting with # are skipped. Only lines whose first five characters are
             ' numeric are kept as parameter rows.
-            If Not String.IsNullOrEmpty(strEachParam) AndAlso Not strEachParam.StartsWith("#") AndAlso IsNumeric(strEachParam.Substring(0, 5)) Then
-                strResult = strEachParam
-                Dim arrPC() As String = strResult.Split(vbTab)
+            If Not String.IsNullOrEmpty(strLine) AndAlso Not strLine.StartsWith("#") AndAlso IsNumeric(strLine.Substring(0, 5)) Then
+                Dim arrPC() As String = strLine.Split(vbTab)
                 Dim strPC As String = arrPC(1)
                 ' Columns are code, name and units. The filter is case-insensitive and matches
                 ' only the name. Keys take the form "NWIS:" plus the code, which is the form
@@ -136,7 +132,7 @@ Public Class clsNwisDv
                         ' An empty response is not an error; the loop moves on to the next
                         ' parameter.
                         If NWISData Is Nothing OrElse NWISData.Tables.Count = 0 Then
-                            GoTo CPUE
+                            GoTo NextParameter
                         End If
 
                         ' If the expected columns are missing, the whole retrieval stops and
@@ -148,7 +144,7 @@ Public Class clsNwisDv
                         Dim strCode As String = ""
                         Dim strName2 As String = ""
                         Dim StrAgency As String = ""
-                        Dim strUnitNum As String = ""
+                        Dim strNetwork As String = ""
                         Dim strParam As String = ""
                         Dim strUnits As String = ""
                         Dim strCalc As String = ""
@@ -167,12 +163,12 @@ Public Class clsNwisDv
                                 Dim codeRows() As DataRow = nameRow.GetChildRows("sourceinfo_sitecode")
                                 For Each codeRow As DataRow In codeRows
                                     StrAgency = CType(GetValue(codeRow, "agencycode", ""), String)
-                                    strUnitNum = CType(GetValue(codeRow, "network", ""), String)
+                                    strNetwork = CType(GetValue(codeRow, "network", ""), String)
                                     ' The network read from the response is overwritten so that
                                     ' station and parameter keys always start with "NWIS:". This
                                     ' lets the dictParameters lookup below find the parameter.
-                                    strUnitNum = "NWIS"
-                                    strCode = CType(strUnitNum & ":" & GetValue(codeRow, "sitecode_text", ""), String)
+                                    strNetwork = "NWIS"
+                                    strCode = strNetwork & ":" & GetValue(codeRow, "sitecode_text", "")
                                 Next
                             Next
 
@@ -188,7 +184,7 @@ Public Class clsNwisDv
                             For Each paramsRow In paramRow
                                 paramCodeRows = paramsRow.GetChildRows("variable_variablecode")
                                 For Each paramCodeRow As DataRow In paramCodeRows
-                                    strParam = CType(strUnitNum & ":" & GetValue(paramCodeRow, "variablecode_text", ""), String)
+                                    strParam = strNetwork & ":" & GetValue(paramCodeRow, "variablecode_text", "")
                                 Next
                                 unitRows = paramsRow.GetChildRows("variable_units")
                                 For Each unitRow In unitRows
@@ -239,7 +235,7 @@ ContinueLoop:
                                 Next
                             Next
                         Next
-CPUE:
+NextParameter:
                     Next
                 Next
             Next
@@ -316,7 +312,7 @@ Public Class clsNwisIV
                     If Not DownloadNwisData(strLink, NWISData) Then Return False
                     nProgress += 1
                     If NWISData Is Nothing OrElse NWISData.Tables.Count = 0 Then
-                        GoTo CPUW
+                        GoTo NextParameter
                     End If
                     If Not ColumnExists(NWISData, "sitecode", "sitecode_Text") OrElse Not ColumnExists(NWISData, "variablecode", "variablecode_Text") Then
                         Return False
@@ -325,7 +321,7 @@ Public Class clsNwisIV
                     Dim strCode As String = ""
                     Dim strName As String = ""
                     Dim StrAgency As String = ""
-                    Dim strUnitNum As String = ""
+                    Dim strNetwork As String = ""
                     Dim strParam As String = ""
                     Dim strUnits As String = ""
                     Dim strCalc As String = ""
@@ -342,10 +338,10 @@ Public Class clsNwisIV
                             Dim codeRows() As DataRow = nameRow.GetChildRows("sourceinfo_sitecode")
                             For Each codeRow As DataRow In codeRows
                                 StrAgency = CType(GetValue(codeRow, "agencycode", ""), String)
-                                strUnitNum = CType(GetValue(codeRow, "network", ""), String)
+                                strNetwork = CType(GetValue(codeRow, "network", ""), String)
                                 ' Unlike the daily provider, the network from the response is kept
                                 ' in the site and parameter keys.
-                                strCode = CType(strUnitNum & ":" & GetValue(codeRow, "sitecode_text", ""), String)
+                                strCode = strNetwork & ":" & GetValue(codeRow, "sitecode_text", "")
                             Next
                         Next
 
@@ -359,7 +355,7 @@ Public Class clsNwisIV
                         For Each paramsRow In paramRow
                             paramCodeRows = paramsRow.GetChildRows("variable_variablecode")
                             For Each paramCodeRow As DataRow In paramCodeRows
-                                strParam = CType(strUnitNum & ":" & GetValue(paramCodeRow, "variablecode_text", ""), String)
+                                strParam = strNetwork & ":" & GetValue(paramCodeRow, "variablecode_text", "")
                             Next
                         Next
 
@@ -396,7 +392,7 @@ ContinueLoop:
                             Next
                         Next
                     Next
-CPUW:
+NextParameter:
                 Next
             Next
             Return True
