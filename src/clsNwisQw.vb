@@ -69,13 +69,12 @@ Public Class clsNwisQw
                     type = pStation.MonitoringLocationIdentity.MonitoringLocationTypeName
                     latitude = CStr(pStation.MonitoringLocationGeospatial.LatitudeMeasure)
                     longitude = CStr(pStation.MonitoringLocationGeospatial.LongitudeMeasure)
-                    Dim locationID = id
                     HUC = CStr(TestNull(pStation.MonitoringLocationIdentity.HUCTwelveDigitCode, ""))
                     ' Only the first occurrence of a station ID is kept. An empty filter keeps
                     ' every station; otherwise the name must contain the filter, ignoring case.
                     If Not dictStations.ContainsKey(id) Then
                         If (NameFilter.Trim = "") OrElse (name.ToUpper.Contains(NameFilter.Trim.ToUpper)) Then
-                            dictStations.Add(id.Trim, New clsStation(id, locationID, name, type, idAgency, agencyName, latitude, longitude, "", HUC, "", ""))
+                            dictStations.Add(id.Trim, New clsStation(id, id, name, type, idAgency, agencyName, latitude, longitude, "", HUC, "", ""))
                         End If
                     End If
                     '### Add this agency to the list of agencies if not already present:
@@ -194,7 +193,7 @@ Public Class clsNwisQw
                             '### See if that site is already in our dictionary (already has that parameter):
                             If Not dictStations.ContainsKey(stationID) Then
                                 If (NameFilter.Trim = "") OrElse (name.ToUpper.Contains(NameFilter.Trim.ToUpper)) Then
-                                    dictStations.Add(stationID.Trim, New clsStation(stationID, stationID, name, type, id, agencyName, latitude, longitude, CStr(county), HUC, CStr(elevation), ""))
+                                    dictStations.Add(stationID.Trim, New clsStation(stationID, stationID, name, type, id, agencyName, latitude, longitude, county, HUC, elevation, ""))
                                 End If
                             End If
                             '### Add this agency to the list of agencies if not already present:
@@ -301,12 +300,10 @@ Public Class clsNwisQw
                             OrgID = OrgID.Trim
 
 
-                            Dim name As String
+                            Dim activityStartDate As String
                             '### Get all of the Activities for this Organization:
                             For Each tblActivity As DataRow In tblOrg.GetChildRows(xDoc.Relations("Organization_Activity"))
-                                ' name holds the ActivityStartDate text, and it is passed as the
-                                ' second argument of every record from this activity.
-                                name = CStr(GetValue(tblActivity.GetChildRows(xDoc.Relations("Activity_ActivityDescription"))(0), "ActivityStartDate", ""))
+                                activityStartDate = CStr(GetValue(tblActivity.GetChildRows(xDoc.Relations("Activity_ActivityDescription"))(0), "ActivityStartDate", ""))
 
                                 '### Get all of the Results for this Activity:
                                 For Each tblResult As DataRow In tblActivity.GetChildRows(xDoc.Relations("Activity_Result"))
@@ -341,7 +338,7 @@ Public Class clsNwisQw
                                         ' packs name, fraction and unit, e.g.
                                         ' "Nitrate;Dissolved;mg/l".
                                         If v <> "" Or c <> "" Then
-                                            lstData.Add(New clsDataRecord(staID, name, p, CObj(v), Nothing, c, Nothing))
+                                            lstData.Add(New clsDataRecord(staID, activityStartDate, p, v, Nothing, c, Nothing))
                                             DataCount += 1
                                         End If
                                     Next tblDesc
@@ -409,7 +406,7 @@ Public Class clsNwisQw
                             Dim dtActivity As Date = CDate(strDate)
                             ' Round-tripping through "MM/dd/yyyy HH:mm" drops the seconds, so
                             ' 14:05:37 becomes 14:05.
-                            Dim ddd As Date = Date.ParseExact(dtActivity.ToString("MM/dd/yyyy HH:mm", Globalization.CultureInfo.InvariantCulture), "MM/dd/yyyy HH:mm", Globalization.CultureInfo.InvariantCulture)
+                            Dim dtActivityMinute As Date = Date.ParseExact(dtActivity.ToString("MM/dd/yyyy HH:mm", Globalization.CultureInfo.InvariantCulture), "MM/dd/yyyy HH:mm", Globalization.CultureInfo.InvariantCulture)
 
                             Dim depth As String = ""
                             If act.ActivityDescription IsNot Nothing AndAlso act.ActivityDescription.ActivityDepthHeightMeasure IsNot Nothing Then
@@ -444,7 +441,7 @@ Public Class clsNwisQw
                             AddValidate("WQX_ResultMeasureUnit", pUnit)
                             ' Here the record's parameter is the plain characteristic name, not
                             ' the packed name;fraction;unit form that GetResults builds.
-                            lstData.Add(New clsDataRecord(SelectedStations(staCount), ddd, p, CObj(sResultMeasureValue), Nothing, sConditional, Nothing, depth))
+                            lstData.Add(New clsDataRecord(SelectedStations(staCount), dtActivityMinute, p, sResultMeasureValue, Nothing, sConditional, Nothing, depth))
                             DataCount += 1
                         Next iResult
                     Next
