@@ -130,10 +130,10 @@ Public Class clsStoret
             Dim ResultType() As String = New String() {"Physical", "Microbiological", "Nutrient", "Metal", "Other"}
             For Each stn As clsStation In dictStations.Values
                 For Each clGroup As String In ResultType
-                    Dim AgCode As String = stn.StationID.Split(":")(1)
-                    Dim StationName As String = stn.StationID.Split(":")(0)
+                    Dim SiteID As String = stn.StationID.Split(":")(1)
+                    Dim AgCode As String = stn.StationID.Split(":")(0)
                     Dim s As String = ""
-                    s = CType(StoretCat.getStationCharacteristicSummary(clGroup, AgCode, StationName)(0), System.Xml.XmlNode).OuterXml
+                    s = CType(StoretCat.getStationCharacteristicSummary(clGroup, SiteID, AgCode)(0), System.Xml.XmlNode).OuterXml
                     XM.ReadXml(New System.IO.StringReader(s))
                 Next
                 iXM += 1
@@ -171,7 +171,7 @@ Public Class clsStoret
                                     With dictParameters(c)
                                         ' Count sums ResultCount across stations and groups.
                                         ' GetResultCount uses this total for its quick count.
-                                        .Count += TestNull(drCHR("ResultCount"), CInt(0))
+                                        .Count += TestNull(drCHR("ResultCount"), 0)
                                     End With
                                 End If
                             Next
