@@ -226,22 +226,22 @@ Public Class clsCuahsi
                         With xmlData.Tables("value")
                             Dim daDateTime As DateTime
                             Dim strValue As String
-                            Dim strMethod As String
+                            Dim strRem As String
 
                             For i As Integer = 0 To .Rows.Count - 1
                                 daDateTime = .Rows.Item(i).Item("DateTime")
                                 strValue = .Rows.Item(i).Item("Value_Text")
-                                strMethod = ""
+                                strRem = ""
                                 If ColumnExists(xmlData, "value", "censorCode") Then
-                                    strMethod = TestNull(.Rows.Item(i).Item("censorCode"), "")
+                                    strRem = TestNull(.Rows.Item(i).Item("censorCode"), "")
                                 End If
 
                                 ' Censor codes map lt and nd to "<", gt to ">", pnq to "P",
                                 ' and nc to blank. The replacements act on substrings in this
                                 ' order.
-                                If strMethod <> "" Then strMethod = strMethod.Replace("lt", "<").Replace("gt", ">").Replace("nc", "").Replace("nd", "<").Replace("pnq", "P")
+                                If strRem <> "" Then strRem = strRem.Replace("lt", "<").Replace("gt", ">").Replace("nc", "").Replace("nd", "<").Replace("pnq", "P")
 
-                                lstData.Add(New clsDataRecord(strStation, daDateTime, strParameter, strValue, Nothing, strMethod, Nothing, strQuality, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing))
+                                lstData.Add(New clsDataRecord(strStation, daDateTime, strParameter, strValue, Nothing, strRem, Nothing, strQuality, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing))
                                 idx += 1
                             Next
 
