@@ -229,7 +229,7 @@ Public Class clsNcdc
                                     DataDate = New Date(CInt(GmtDate.Substring(0, 4)), CInt(GmtDate.Substring(4, 2)), CInt(GmtDate.Substring(6, 2)), CInt(GmtTime.Substring(0, 2)), CInt(GmtTime.Substring(2, 2)), 0)
                                 ' A non-numeric elemfld1 leaves Value at MaxValue, so the row
                                 ' is dropped.
-                                If IsNumeric(dr("elemfld1")) Then Value = CDbl(Val(dr("elemfld1")))
+                                If IsNumeric(dr("elemfld1")) Then Value = Val(dr("elemfld1"))
                         End Select
 
                         ' The values -99999 and 99999 are treated as missing.
